@@ -34,11 +34,11 @@ Partial Friend Class FormSONDAGEM
 	''' hold TXTGO1S, TXTCA1S, TXTGO2S, TXTCA2S, TXTGO3S and TXTCA3S in that order. GOLPESV is
 	''' scratch space for rebuilding.
 	''' </summary>
-	Dim GOLPES(,) As String
-	Dim GOLPESV(,) As String
-	Dim LMC() As String
-	Dim LMN() As String
-	Dim TIPOREL() As String
+	Dim GOLPES(101, 7) As String
+	Dim GOLPESV(101, 7) As String
+	Dim LMC(10) As String
+	Dim LMN(10) As String
+	Dim TIPOREL() As String = {"PADRAO"}
 
 	Public WithEvents Frame1 As System.Windows.Forms.GroupBox
 	Public WithEvents CMDFR1 As System.Windows.Forms.Button

@@ -9,8 +9,17 @@ Partial Class FormSONDAGEM
 
     Inherits System.Windows.Forms.Form
 #Region "VARIAVEIS"
-
-
+    ' Header lines of the survey file (1 to 20) and their labels.
+    Dim LINHA(20) As String
+    Dim LI(20) As String
+    ' One line of blow counts or of a layer, as read from the file.
+    Dim GOLPESX As String
+    Dim MATERIALX As String
+    ' Scratch copy of MATERIAL for rebuilding, columns 1 to 16.
+    Dim MATERIALV(101, 16) As String
+    ' Index and layer name chosen in ComboBox1 to ComboBox4.
+    Dim ILM1, ILM2, ILM3, ILM4 As Short
+    Dim TXTHT1, TXTHT2, TXTHT3, TXTHT4 As String
 #End Region
 #Region "BOTÕES COMANDOS DE ARQUIVOS"
 

@@ -22,7 +22,7 @@ Partial Class FormSONDAGEM
 
     Dim XTIPO As Short
     Dim XFLAGVERIFICA As Boolean
-    Dim MATERIAL(,) As String
+    Dim MATERIAL(101, 16) As String
 
     ''' <summary>
     ''' The CMDFR1 handler runs first, then USERS5 takes the combo text, and only after that are the
