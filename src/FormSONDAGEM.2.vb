@@ -361,7 +361,7 @@ Partial Friend Class FormSONDAGEM
 		TXTCA3S.Text = GOLPES(I, 7)
 	End Sub
 
-	Private Sub SONDAGEM_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub SONDAGEM_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' Values come from the USERS1 to USERS4 string system variables, so they must be set
 		' before the form loads.
 		XDRV = ZwSoft.ZwCAD.ApplicationServices.Application.GetSystemVariable("USERS1") 'Drive de gravação
@@ -452,7 +452,7 @@ Partial Friend Class FormSONDAGEM
 
 	End Sub
 
-	Private Sub CMDFR1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub CMDFR1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDFR1.Click
 		'Golpes
 		Frame1.Visible = True
 		Frame2.Visible = False
@@ -463,7 +463,7 @@ Partial Friend Class FormSONDAGEM
 		CMDFR3.Enabled = True
 	End Sub
 
-	Private Sub CMDFR2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub CMDFR2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDFR2.Click
 		'Outros dados
 		Frame1.Visible = False
 		Frame2.Visible = True
@@ -474,7 +474,7 @@ Partial Friend Class FormSONDAGEM
 		CMDFR3.Enabled = True
 	End Sub
 
-	Private Sub CMDFR3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub CMDFR3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDFR3.Click
 		'Sondagens
 		Frame1.Visible = False
 		Frame2.Visible = False
