@@ -15,34 +15,34 @@ Partial Friend Class FormSONDAGEM
 	Public WithEvents CMDVIDEO As System.Windows.Forms.Button
 #End Region
 
-    Private Sub TXTCLIE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTCLIE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTCLIE.TextChanged
         ' Only non-empty text marks the form as changed. Clearing a field alone does not set
         ' FLAGSALVAR.
         If TXTCLIE.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTREFE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTREFE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTREFE.TextChanged
         If TXTREFE.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTNFUR_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTNFUR_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTNFUR.TextChanged
         If TXTNFUR.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTNFUR_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTNFUR_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTNFUR.Validating
         ' SUBLERREF runs only when the address is still blank and the number is neither blank nor
         ' "SP-01".
         If TXTNFUR.Text <> "" AndAlso TXTENDR.Text = "" And TXTNFUR.Text <> "SP-01" Then SUBLERREF()
     End Sub
 
-    Private Sub TXTENDR_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTENDR_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTENDR.TextChanged
         If TXTENDR.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTBCES_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTBCES_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTBCES.TextChanged
         If TXTBCES.Text <> "" Then FLAGSALVAR = True
     End Sub
 
-    Private Sub TXTCOT1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTCOT1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTCOT1.TextChanged
         If TXTCOT1.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTCOT1_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTCOT1_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTCOT1.Validating
         If TXTCOT1.Text <> "" Then
             ' Val reads only a dot as the decimal point and stops at the first other character. A
             ' typed "2,5" therefore becomes 2.00, and empty or non-numeric text becomes 0.00.
@@ -62,10 +62,10 @@ Partial Friend Class FormSONDAGEM
         End If
     End Sub
 
-    Private Sub TXTENGE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTENGE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTENGE.TextChanged
         If TXTENGE.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTENGE_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTENGE_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTENGE.Validating
         If TXTENGE.Text <> "" Then
             TXTENGE.Text = VB6.Format(Val(TXTENGE.Text), "0.00")
             TXT = ""
@@ -79,13 +79,13 @@ Partial Friend Class FormSONDAGEM
             TXTENGE.Text = TXT
         End If
     End Sub
-    Private Sub TXTDIMA_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTDIMA_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTDIMA.TextChanged
         If TXTDIMA.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTNAIN_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTNAIN_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTNAIN.TextChanged
         If TXTNAIN.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTNAIN_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTNAIN_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTNAIN.Validating
         If TXTNAIN.Text <> "" Then
             TXTNAIN.Text = StrConv(TXTNAIN.Text, vbUpperCase)
             ' The words SECO and NFE are kept as they are, not turned into numbers. Uppercasing
@@ -105,14 +105,14 @@ Partial Friend Class FormSONDAGEM
         End If
     End Sub
 
-    Private Sub TXTNAINDH_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTNAINDH_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTNAINDH.TextChanged
         If TXTNAINDH.Text <> "" Then FLAGSALVAR = True
     End Sub
 
-    Private Sub TXTNAFI_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTNAFI_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTNAFI.TextChanged
         If TXTNAFI.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTNAFI_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTNAFI_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTNAFI.Validating
         If TXTNAFI.Text <> "" Then
             TXTNAFI.Text = StrConv(TXTNAFI.Text, vbUpperCase)
             If TXTNAFI.Text <> "SECO" And TXTNAFI.Text <> "NFE" Then
@@ -130,34 +130,34 @@ Partial Friend Class FormSONDAGEM
         End If
     End Sub
 
-    Private Sub TXTNAFIDH_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTNAFIDH_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTNAFIDH.TextChanged
         If TXTNAFIDH.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTDENU_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTDENU_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTDENU.TextChanged
         If TXTDENU.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTDENU_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTDENU_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTDENU.Validating
         ' Pads to two digits without Val, so text that is not numeric is passed to Format as it
         ' is.
         If TXTDENU.Text <> "" Then TXTDENU.Text = VB6.Format(TXTDENU.Text, "00")
     End Sub
-    Private Sub TXTDEST_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTDEST_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTDEST.TextChanged
         If TXTDEST.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTELC1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTELC1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTELC1.TextChanged
         If TXTELC1.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTELC2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTELC2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTELC2.TextChanged
         If TXTELC2.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTELC3_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTELC3_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTELC3.TextChanged
         If TXTELC3.Text <> "" Then FLAGSALVAR = True
     End Sub
-    Private Sub TXTREFE_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTREFE_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTREFE.Validating
         ' Runs even on an empty box, which turns it into "0000".
         TXTREFE.Text = VB6.Format(Val(TXTREFE.Text), "0000")
     End Sub
-    Private Sub TXTCOMEN_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXTCOMEN_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTCOMEN.TextChanged
         If TXTCOMEN.Text <> "" Then FLAGSALVAR = True
     End Sub
     ''' <summary>
