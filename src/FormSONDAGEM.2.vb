@@ -64,8 +64,7 @@ Partial Friend Class FormSONDAGEM
 	Public WithEvents LBGOLPES As System.Windows.Forms.ListBox
 	Public WithEvents Frame2 As System.Windows.Forms.GroupBox
 
-	Private Sub CMDOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-
+	Private Sub CMDOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDOK.Click
 		FLAGINS = True
 
 		If NG > 0 Then
@@ -150,8 +149,7 @@ Partial Friend Class FormSONDAGEM
 		FLAGSALVAR = True
 	End Sub
 
-	Private Sub CMDDEL_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-
+	Private Sub CMDDEL_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDDEL.Click
 		' With no selection nothing is removed, but the list is still redrawn and the fields
 		' cleared.
 		If LBGOLPES.SelectedIndex > -1 Then
@@ -194,7 +192,7 @@ Partial Friend Class FormSONDAGEM
 
 	End Sub
 
-	Private Sub TXTPROFS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TXTPROFS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTPROFS.LostFocus
 		If Not TXTPROFS.Text = "" Then
 			' Val reads only a dot as the decimal point, so a comma written by Format is turned
 			' back into a dot to keep sorting by Val working. Example: "2.5" becomes "02.50". Only
@@ -212,7 +210,7 @@ Partial Friend Class FormSONDAGEM
 		End If
 	End Sub
 
-	Private Sub TXTPROFS_Exit(ByVal Cancel As Boolean)
+	Private Sub TXTPROFS_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTPROFS.Validating
 		If Not TXTPROFS.Text = "" Then
 			TXTPROFS.Text = VB6.Format(Val(TXTPROFS.Text), "00.00")
 			TXT = ""
@@ -227,7 +225,7 @@ Partial Friend Class FormSONDAGEM
 		End If
 	End Sub
 
-	Private Sub TXTGO1S_Exit(ByVal Cancel As Boolean)
+	Private Sub TXTGO1S_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTGO1S.Validating
 		If TXTGO1S.Text = "" Then
 			TXTGO1S.Text = "  "
 		End If
@@ -241,7 +239,7 @@ Partial Friend Class FormSONDAGEM
 		End If
 	End Sub
 
-	Private Sub TXTGO2S_Exit(ByVal Cancel As Boolean)
+	Private Sub TXTGO2S_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTGO2S.Validating
 		If TXTGO2S.Text = "" Then
 			TXTGO2S.Text = "  "
 		End If
@@ -252,7 +250,7 @@ Partial Friend Class FormSONDAGEM
 
 	End Sub
 
-	Private Sub TXTGO3S_Exit(ByVal Cancel As Boolean)
+	Private Sub TXTGO3S_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTGO3S.Validating
 		If TXTGO3S.Text = "" Then
 			TXTGO3S.Text = "  "
 		End If
@@ -263,41 +261,41 @@ Partial Friend Class FormSONDAGEM
 
 	End Sub
 
-	Private Sub TXTCA1S_Exit(ByVal Cancel As Boolean)
+	Private Sub TXTCA1S_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTCA1S.Validating
 		If TXTCA1S.Text = "" Then
 			TXTCA1S.Text = "  "
 		End If
 		TXTCA1S.Text = VB6.Format(TXTCA1S.Text, "!@@")
 	End Sub
 
-	Private Sub TXTCA2S_Exit(ByVal Cancel As Boolean)
+	Private Sub TXTCA2S_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTCA2S.Validating
 		If TXTCA2S.Text = "" Then
 			TXTCA2S.Text = "  "
 		End If
 		TXTCA2S.Text = VB6.Format(TXTCA2S.Text, "!@@")
 	End Sub
 
-	Private Sub TXTCA3S_Exit(ByVal Cancel As Boolean)
+	Private Sub TXTCA3S_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTCA3S.Validating
 		If TXTCA3S.Text = "" Then
 			TXTCA3S.Text = "  "
 		End If
 		TXTCA3S.Text = VB6.Format(TXTCA3S.Text, "!@@")
 	End Sub
 
-	Private Sub TXTPROFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub TXTPROFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTPROFS.KeyPress
 		If e.KeyChar = Chr(13) Then
 			' Enter moves to the next control, as Tab does.
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
-	Private Sub TXTGO1S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub TXTGO1S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTGO1S.KeyPress
 		If e.KeyChar = Chr(13) Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
-	Private Sub TXTCA1S_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TXTCA1S_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTCA1S.Enter
 		If TXTCA1S.Text = "" Then
 			' Prefilled with 15 and selected, so typing replaces the default.
 			TXTCA1S.Text = "15"
@@ -305,51 +303,51 @@ Partial Friend Class FormSONDAGEM
 		TXTCA1S.SelectAll()
 	End Sub
 
-	Private Sub TXTCA1S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub TXTCA1S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTCA1S.KeyPress
 		If e.KeyChar = Chr(13) Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
-	Private Sub TXTGO2S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub TXTGO2S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTGO2S.KeyPress
 		If e.KeyChar = Chr(13) Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
-	Private Sub TXTCA2S_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TXTCA2S_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTCA2S.Enter
 		If TXTCA2S.Text = "" Then
 			TXTCA2S.Text = "15"
 		End If
 		TXTCA2S.SelectAll()
 	End Sub
 
-	Private Sub TXTCA2S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub TXTCA2S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTCA2S.KeyPress
 		If e.KeyChar = Chr(13) Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
-	Private Sub TXTGO3S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub TXTGO3S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTGO3S.KeyPress
 		If e.KeyChar = Chr(13) Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
-	Private Sub TXTCA3S_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TXTCA3S_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTCA3S.Enter
 		If TXTCA3S.Text = "" Then
 			TXTCA3S.Text = "15"
 		End If
 		TXTCA3S.SelectAll()
 	End Sub
 
-	Private Sub TXTCA3S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub TXTCA3S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTCA3S.KeyPress
 		If e.KeyChar = Chr(13) Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
-	Private Sub LBGOLPES_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub LBGOLPES_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBGOLPES.SelectedIndexChanged
 		ILB = LBGOLPES.SelectedIndex
 		I = ILB + 1
 		TXTPROFS.Text = GOLPES(I, 1)

@@ -41,6 +41,12 @@ Friend Module Helpers
         box.FindForm().SelectNextControl(box, True, True, True, True)
     End Sub
 
+    ''' <summary>Clicks a button as the mouse does, which first takes the focus.</summary>
+    Public Sub Click(ByVal button As Button)
+        button.Focus()
+        button.PerformClick()
+    End Sub
+
     ''' <summary>
     ''' Once a modal window with a button of this text opens, types fileName into it (a file
     ''' dialog) and presses that button; keeps the window's message in Said.
