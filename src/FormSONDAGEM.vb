@@ -165,7 +165,7 @@ Partial Friend Class FormSONDAGEM
     ''' is by exact text, so it relies on both depths having the same "00.00" dot format from the
     ''' focus handlers: a typed "2" only matches once it has become "02.00".
     ''' </summary>
-    Private Sub CMDOKM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMDOKM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDOKM.Click
         FLAGINS = True
         'VERIFICA SE JÁ EXISTE PROFUNDIDADE NA MATRIZ, AÍ MODIFICA ESTA............
         If NM > 0 Then
@@ -278,7 +278,7 @@ Partial Friend Class FormSONDAGEM
     ''' Deletes the row at ILBM, which the list selection handler keeps in step with the selected
     ''' item.
     ''' </summary>
-    Private Sub CMDDELM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMDDELM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDDELM.Click
         If LBMATERIAL.SelectedIndex > -1 Then
             K = 1
             For I = 1 To NM
@@ -313,9 +313,10 @@ Partial Friend Class FormSONDAGEM
         TXTTEXTO1.Text = ""
         TXTTEXTO2.Text = ""
         TXTTEXTO3.Text = ""
+        TXTTEXTO.Text = ""
         FLAGSALVAR = True
     End Sub
-    Private Sub TXTPROF1S_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TXTPROF1S_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXTPROF1S.LostFocus
         If TXTPROF1S.Text <> "" Then
             TXTPROF1S.Text = VB6.Format(Val(TXTPROF1S.Text), "00.00")
             TXT = ""
@@ -329,7 +330,7 @@ Partial Friend Class FormSONDAGEM
             TXTPROF1S.Text = TXT
         End If
     End Sub
-    Private Sub TXTPROF1S_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTPROF1S_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTPROF1S.Validating
         If TXTPROF1S.Text <> "" Then
             TXTPROF1S.Text = VB6.Format(Val(TXTPROF1S.Text), "00.00")
             TXT = ""
@@ -343,7 +344,7 @@ Partial Friend Class FormSONDAGEM
             TXTPROF1S.Text = TXT
         End If
     End Sub
-    Private Sub TXTPROF2S_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TXTPROF2S_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXTPROF2S.LostFocus
         If TXTPROF2S.Text <> "" Then
             TXTPROF2S.Text = VB6.Format(Val(TXTPROF2S.Text), "00.00")
             TXT = ""
@@ -373,7 +374,7 @@ Partial Friend Class FormSONDAGEM
             End If
         End If
     End Sub
-    Private Sub TXTPROF2S_Exit(ByVal Cancel As Boolean)
+    Private Sub TXTPROF2S_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTPROF2S.Validating
         If TXTPROF2S.Text <> "" Then
             ' Running this again after LostFocus leaves the text unchanged, because the text is
             ' already formatted.
@@ -406,33 +407,33 @@ Partial Friend Class FormSONDAGEM
         ComboBox0.Text = TIPOREL(ComboBox0.SelectedIndex)
     End Sub
 
-    Private Sub ComboBox1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ComboBox1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComboBox1.TextChanged
         ' SelectedIndex is -1 when the text matches no entry. LMN is then not read.
         ILM1 = ComboBox1.SelectedIndex
         If ILM1 > -1 Then TXTHT1 = LMN(ILM1)
     End Sub
-    Private Sub COMBOBOX1_Exit(ByVal Cancel As Boolean)
+    Private Sub COMBOBOX1_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles ComboBox1.Validating
         If ComboBox2.Text = "" Then ComboBox2.SelectedIndex = 0
     End Sub
-    Private Sub ComboBox2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ComboBox2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComboBox2.TextChanged
         ILM2 = ComboBox2.SelectedIndex
         If ILM2 > -1 Then TXTHT2 = LMN(ILM2)
     End Sub
-    Private Sub COMBOBOX2_Exit(ByVal Cancel As Boolean)
+    Private Sub COMBOBOX2_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles ComboBox2.Validating
         If ComboBox3.Text = "" Then ComboBox3.SelectedIndex = 0
     End Sub
-    Private Sub ComboBox3_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ComboBox3_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComboBox3.TextChanged
         ILM3 = ComboBox3.SelectedIndex
         If ILM3 > -1 Then TXTHT3 = LMN(ILM3)
     End Sub
-    Private Sub COMBOBOX3_Exit(ByVal Cancel As Boolean)
+    Private Sub COMBOBOX3_Exit(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles ComboBox3.Validating
         If ComboBox4.Text = "" Then ComboBox4.SelectedIndex = 0
     End Sub
-    Private Sub ComboBox4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ComboBox4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComboBox4.TextChanged
         ILM4 = ComboBox4.SelectedIndex
         If ILM4 > -1 Then TXTHT4 = LMN(ILM4)
     End Sub
-    Private Sub LBMATERIAL_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub LBMATERIAL_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBMATERIAL.SelectedIndexChanged
         ILBM = LBMATERIAL.SelectedIndex
         'Dfaço a varredura par achar o material... para I + 1
         I = ILBM + 1

@@ -34,10 +34,10 @@ Friend Module Helpers
         Return FORM
     End Function
 
-    ''' <summary>Types into a box and leaves it for the next control, as Tab does.</summary>
+    ''' <summary>Types into a box (Nothing: types nothing) and leaves it for the next control, as Tab does.</summary>
     Public Sub Type(ByVal box As Control, ByVal text As String)
         box.Focus()
-        box.Text = text
+        If text IsNot Nothing Then box.Text = text
         box.FindForm().SelectNextControl(box, True, True, True, True)
     End Sub
 
