@@ -65,6 +65,7 @@ Partial Friend Class FormSONDAGEM
 	Public WithEvents Frame2 As System.Windows.Forms.GroupBox
 
 	Private Sub CMDOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDOK.Click
+
 		FLAGINS = True
 
 		If NG > 0 Then
@@ -150,6 +151,7 @@ Partial Friend Class FormSONDAGEM
 	End Sub
 
 	Private Sub CMDDEL_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDDEL.Click
+
 		' With no selection nothing is removed, but the list is still redrawn and the fields
 		' cleared.
 		If LBGOLPES.SelectedIndex > -1 Then

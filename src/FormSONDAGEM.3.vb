@@ -27,7 +27,7 @@ Partial Class FormSONDAGEM
     ''' Loads a survey text file into the form: a 20-line header, then the blow-count rows, then the
     ''' soil layers, in the same layout the save handler writes.
     ''' </summary>
-    Private Sub CMDABRIRDADOS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMDABRIRDADOS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDABRIRDADOS.Click
 
         ' Offers to save unsaved edits first, through the save handler, before the form is
         ' overwritten.
@@ -42,8 +42,8 @@ Partial Class FormSONDAGEM
         OpenFileDialog1.FileName = XARQTXT
         OpenFileDialog1.DefaultExt = "txt"
         OpenFileDialog1.Filter = "Arquivo de Sondagem (*.txt) |*.txt"
-        OpenFileDialog1.ShowDialog()
-        ' The chosen path is read from FileName, and an empty name is treated as no file chosen.
+        ' A cancelled dialog keeps the name it was given, so it is emptied: no file chosen.
+        If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then OpenFileDialog1.FileName = ""
         XARQTXT = OpenFileDialog1.FileName
         If XARQTXT <> "" Then
             FRMSONDAGEM.Text = XARQTXT
@@ -180,7 +180,7 @@ Partial Class FormSONDAGEM
     ''' <summary>
     ''' Writes the form back to the survey file in the layout the open handler parses.
     ''' </summary>
-    Private Sub CMDSALVARDADOS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMDSALVARDADOS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDSALVARDADOS.Click
 
         ' These CAD user variables are set even if no file ends up being saved.
         SetSystemVariable("USERS2", XARQREF)
@@ -198,7 +198,7 @@ Partial Class FormSONDAGEM
                 XARQTXT = TXTREFE.Text & "-" & TXTNFUR.Text
             End If
             SaveFileDialog1.FileName = XARQTXT
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then SaveFileDialog1.FileName = ""
             XARQTXT = SaveFileDialog1.FileName
         End If
 

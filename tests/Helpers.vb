@@ -48,27 +48,38 @@ Friend Module Helpers
     End Sub
 
     ''' <summary>
-    ''' Once a modal window with a button of this text opens, types fileName into it (a file
-    ''' dialog) and presses that button; keeps the window's message in Said.
+    ''' Answers the modal windows that open next, in order: each answer is a button's text, or
+    ''' "Button|file name" for a file dialog. Said keeps the texts of every window answered. A window
+    ''' that nobody answers is closed after ten seconds, so that a test fails instead of hanging.
     ''' </summary>
     Public Said As New List(Of String)
-    Public Sub Answer(ByVal buttonText As String, Optional ByVal fileName As String = Nothing)
+    Public Sub Answer(ByVal ParamArray answers As String())
+        Dim PENDING As New Queue(Of String)(answers)
+        Dim TICKS = 0
         Dim TIMER As New Timer With {.Interval = 100}
         AddHandler TIMER.Tick,
             Sub()
-                For Each DIALOG In Application.OpenForms.Cast(Of Form)().ToArray()
+                TICKS += 1
+                For Each DIALOG In Application.OpenForms.Cast(Of Form)().Where(Function(F) Not TypeOf F Is SONDAGEM.FormSONDAGEM).ToArray()
                     Dim ALL = Descendants(DIALOG)
-                    Dim BUTTON = ALL.OfType(Of Button)().FirstOrDefault(Function(B) B.Text = buttonText)
-                    If BUTTON Is Nothing OrElse TypeOf DIALOG Is SONDAGEM.FormSONDAGEM Then Continue For
-                    TIMER.Stop()
-                    Said.AddRange(ALL.Select(Function(C) C.Text))
-                    If fileName IsNot Nothing Then
-                        ALL.Where(Function(C) C.GetType() Is GetType(ComboBox)).OrderBy(Function(C) C.Top).First().Text = fileName
+                    Dim PARTS = If(PENDING.Count > 0, PENDING.Peek(), "").Split("|"c)
+                    Dim BUTTON = ALL.OfType(Of Button)().FirstOrDefault(Function(B) B.Text = PARTS(0))
+                    If BUTTON Is Nothing Then
+                        If TICKS > 100 Then DIALOG.Close()
+                        Continue For
                     End If
+                    PENDING.Dequeue()
+                    Said.AddRange(ALL.Select(Function(C) C.Text))
+                    ' A message box keeps its message in a field of its own, not in a control.
+                    Said.AddRange(DIALOG.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                  Where(Function(F) F.FieldType Is GetType(String)).Select(Function(F) CStr(F.GetValue(DIALOG))))
+                    If PARTS.Length > 1 Then ALL.Where(Function(C) C.GetType() Is GetType(ComboBox)).OrderBy(Function(C) C.Top).First().Text = PARTS(1)
                     BUTTON.PerformClick()
-                    Exit For
+                    TICKS = 0
                 Next
+                If PENDING.Count = 0 OrElse TICKS > 150 Then TIMER.Stop()
             End Sub
+        Said.Clear()
         TIMER.Start()
     End Sub
 
