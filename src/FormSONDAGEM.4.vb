@@ -28,7 +28,7 @@ Partial Class FormSONDAGEM
     ''' The CMDFR1 handler runs first, then USERS5 takes the combo text, and only after that are the
     ''' fields checked. So USERS5 changes even when checking fails.
     ''' </summary>
-    Private Sub CMDDESENHAR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMDDESENHAR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDDESENHAR.Click
         CMDFR1_Click(CMDFR1, New System.EventArgs())
         ZwSoft.ZwCAD.ApplicationServices.Application.SetSystemVariable("USERS5", CType(Me.ComboBox0.Text, Object))
         Call VERIFICADADOS()
@@ -58,7 +58,7 @@ Partial Class FormSONDAGEM
     ''' <summary>
     ''' Unlike drawing, exit goes ahead whether or not the user saves.
     ''' </summary>
-    Private Sub CMDSAIR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMDSAIR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDSAIR.Click
         If FLAGSALVAR = True Then
             If MsgBox("Deseja SALVAR ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Aviso") = MsgBoxResult.Yes Then
                 CMDSALVARDADOS_Click(CMDSALVARDADOS, New System.EventArgs())
@@ -100,80 +100,80 @@ Partial Class FormSONDAGEM
         ' Reset first so a pass from an earlier call does not carry over; the flag turns True only
         ' after every field passes.
         XFLAGVERIFICA = False
-        If IsNothing(TXTCLIE.Text) = True Then
+        If TXTCLIE.Text = "" Then
             TXTCLIE.Focus()
             MsgBox("*** Informe o Nome do Cliente. ***")
             Exit Sub
         End If
 
-        If IsNothing(TXTREFE.Text) = True Then
+        If TXTREFE.Text = "" Then
             TXTREFE.Focus()
             MsgBox("*** Informe o Numero do Relatorio. ***")
             Exit Sub
         End If
 
-        If IsNothing(TXTENDR.Text) = True Then
+        If TXTENDR.Text = "" Then
             TXTENDR.Focus()
             MsgBox("*** Informe o Endereço. ***")
             Exit Sub
         End If
 
-        If IsNothing(TXTBCES.Text) = True Then
+        If TXTBCES.Text = "" Then
             TXTBCES.Focus()
             MsgBox("*** Informe o Bairro / Cidade / Estado. ***")
             Exit Sub
         End If
 
-        If IsNothing(TXTNFUR.Text) = True Then
+        If TXTNFUR.Text = "" Then
             TXTNFUR.Focus()
             MsgBox("*** Informe o Numero do furo. ***")
             Exit Sub
         End If
-        If IsNothing(TXTDIMA.Text) = True Then
+        If TXTDIMA.Text = "" Then
             TXTDIMA.Focus()
             MsgBox("*** Informe a Data de Inicio. ***")
             Exit Sub
         End If
-        If IsNothing(TXTCOT1.Text) = True Then
+        If TXTCOT1.Text = "" Then
             TXTCOT1.Focus()
             MsgBox("*** Informe a Cota do Furo. ***")
             Exit Sub
         End If
-        If IsNothing(TXTENGE.Text) = True Then
+        If TXTENGE.Text = "" Then
             TXTENGE.Focus()
             MsgBox("*** Informe o revestimento. ***")
             Exit Sub
         End If
-        If IsNothing(TXTDENU.Text) = True Then
+        If TXTDENU.Text = "" Then
             TXTDENU.Focus()
             MsgBox("*** Informe o Numero do Desenho. ***")
             Exit Sub
         End If
-        If IsNothing(TXTDEST.Text) = True Then
+        If TXTDEST.Text = "" Then
             TXTDEST.Focus()
             MsgBox("*** Informe o Nome do Desenhista. ***")
             Exit Sub
         End If
 
-        If IsNothing(TXTNAIN.Text) = True Then
+        If TXTNAIN.Text = "" Then
             TXTNAIN.Focus()
             MsgBox("*** Informe o Nivel Inicial. ***")
             Exit Sub
         End If
 
-        If IsNothing(TXTNAINDH.Text) = True Then
+        If TXTNAINDH.Text = "" Then
             TXTNAINDH.Focus()
             MsgBox("*** Informe a Data e Hora do Nivel Inicial. ***")
             Exit Sub
         End If
 
-        If IsNothing(TXTNAFI.Text) = True Then
+        If TXTNAFI.Text = "" Then
             TXTNAFI.Focus()
             MsgBox("*** Informe o Nivel Final. ***")
             Exit Sub
         End If
 
-        If IsNothing(TXTNAFIDH.Text) = True Then
+        If TXTNAFIDH.Text = "" Then
             TXTNAFIDH.Focus()
             MsgBox("*** Informe a Data e Hora do Nivel Final. ***")
             Exit Sub

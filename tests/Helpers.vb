@@ -34,6 +34,17 @@ Friend Module Helpers
         Return FORM
     End Function
 
+    ''' <summary>Fills every required header field, as a user types them.</summary>
+    Public Sub FillSurvey(ByVal FORM As SONDAGEM.FormSONDAGEM, ByVal boring As String)
+        Dim BOXES = {FORM.TXTREFE, FORM.TXTCLIE, FORM.TXTENDR, FORM.TXTBCES, FORM.TXTNFUR, FORM.TXTDIMA, FORM.TXTDTMA, FORM.TXTCOT1, FORM.TXTENGE,
+                     FORM.TXTNAIN, FORM.TXTNAINDH, FORM.TXTNAFI, FORM.TXTNAFIDH, FORM.TXTDENU, FORM.TXTDEST}
+        Dim VALUES = {"0012", "CONSTRUTORA X", "RUA B, 2", "CENTRO/CAMPINAS/SP", boring, "01/03/2026", "05/03/2026", "12.50", "2.00",
+                      "1.20", "01/03/2026 08:00", "SECO", "05/03/2026 17:00", "03", "JOSE"}
+        For I = 0 To BOXES.Length - 1
+            BOXES(I).Text = VALUES(I)
+        Next
+    End Sub
+
     ''' <summary>Types into a box (Nothing: types nothing) and leaves it for the next control, as Tab does.</summary>
     Public Sub Type(ByVal box As Control, ByVal text As String)
         box.Focus()
@@ -53,10 +64,13 @@ Friend Module Helpers
     ''' that nobody answers is closed after ten seconds, so that a test fails instead of hanging.
     ''' </summary>
     Public Said As New List(Of String)
+    Private ANSWERING As New Timer With {.Interval = 100}
     Public Sub Answer(ByVal ParamArray answers As String())
         Dim PENDING As New Queue(Of String)(answers)
         Dim TICKS = 0
-        Dim TIMER As New Timer With {.Interval = 100}
+        ANSWERING.Dispose()
+        ANSWERING = New Timer With {.Interval = 100}
+        Dim TIMER = ANSWERING
         AddHandler TIMER.Tick,
             Sub()
                 TICKS += 1

@@ -3,16 +3,6 @@ Imports CAD = ZwSoft.ZwCAD.ApplicationServices.Application
 
 Public Class OpenSaveTests
 
-    Private Sub FillSurvey(ByVal FORM As SONDAGEM.FormSONDAGEM, ByVal boring As String)
-        Dim BOXES = {FORM.TXTREFE, FORM.TXTCLIE, FORM.TXTENDR, FORM.TXTBCES, FORM.TXTNFUR, FORM.TXTDIMA, FORM.TXTDTMA, FORM.TXTCOT1, FORM.TXTENGE,
-                     FORM.TXTNAIN, FORM.TXTNAINDH, FORM.TXTNAFI, FORM.TXTNAFIDH, FORM.TXTDENU, FORM.TXTDEST}
-        Dim VALUES = {"0012", "CONSTRUTORA X", "RUA B, 2", "CENTRO/CAMPINAS/SP", boring, "01/03/2026", "05/03/2026", "12.50", "2.00",
-                      "1.20", "01/03/2026 08:00", "SECO", "05/03/2026 17:00", "03", "JOSE"}
-        For I = 0 To BOXES.Length - 1
-            BOXES(I).Text = VALUES(I)
-        Next
-    End Sub
-
     Private Function Fields(ByVal FORM As SONDAGEM.FormSONDAGEM) As String()
         Return {FORM.TXTREFE.Text, FORM.TXTCLIE.Text, FORM.TXTENDR.Text, FORM.TXTBCES.Text, FORM.ComboBox0.Text, FORM.TXTNFUR.Text, FORM.TXTDIMA.Text,
                 FORM.TXTDTMA.Text, FORM.TXTCOT1.Text, FORM.TXTENGE.Text, FORM.TXTNAIN.Text, FORM.TXTNAINDH.Text, FORM.TXTNAFI.Text, FORM.TXTNAFIDH.Text,
