@@ -42,132 +42,138 @@ Partial Class FormSONDAGEM
         OpenFileDialog1.FileName = XARQTXT
         OpenFileDialog1.DefaultExt = "txt"
         OpenFileDialog1.Filter = "Arquivo de Sondagem (*.txt) |*.txt"
-        ' A cancelled dialog keeps the name it was given, so it is emptied: no file chosen.
+        ' A cancelled dialog keeps the name it was given, so it is emptied: no file chosen, and
+        ' the current survey file stays.
         If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then OpenFileDialog1.FileName = ""
-        XARQTXT = OpenFileDialog1.FileName
-        If XARQTXT <> "" Then
+        If OpenFileDialog1.FileName <> "" Then
+            XARQTXT = OpenFileDialog1.FileName
             FRMSONDAGEM.Text = XARQTXT
             Me.Text = XNOME & " * BOLETIM DE SONDAGEM"
             FileOpen(1, XARQTXT, OpenMode.Input)
+            ' A short or damaged file fails a read. Finally still closes file number 1, which the
+            ' data file uses too, so later opens are not refused.
+            Try
 
-            ' The header is always exactly 20 lines. Each value starts at column 25, just after
-            ' the 24-character label written on save.
-            LINHA(1) = LineInput(1)
-            LINHA(2) = LineInput(1)
-            LINHA(3) = LineInput(1)
-            LINHA(4) = LineInput(1)
-            LINHA(5) = LineInput(1)
-            LINHA(6) = LineInput(1)
-            LINHA(7) = LineInput(1)
-            LINHA(8) = LineInput(1)
-            LINHA(9) = LineInput(1)
-            LINHA(10) = LineInput(1)
-            LINHA(11) = LineInput(1)
-            LINHA(12) = LineInput(1)
-            LINHA(13) = LineInput(1)
-            LINHA(14) = LineInput(1)
-            LINHA(15) = LineInput(1)
-            LINHA(16) = LineInput(1)
-            LINHA(17) = LineInput(1)
-            LINHA(18) = LineInput(1)
-            LINHA(19) = LineInput(1)
-            LINHA(20) = LineInput(1)
+                ' The header is always exactly 20 lines. Each value starts at column 25, just after
+                ' the 24-character label written on save.
+                LINHA(1) = LineInput(1)
+                LINHA(2) = LineInput(1)
+                LINHA(3) = LineInput(1)
+                LINHA(4) = LineInput(1)
+                LINHA(5) = LineInput(1)
+                LINHA(6) = LineInput(1)
+                LINHA(7) = LineInput(1)
+                LINHA(8) = LineInput(1)
+                LINHA(9) = LineInput(1)
+                LINHA(10) = LineInput(1)
+                LINHA(11) = LineInput(1)
+                LINHA(12) = LineInput(1)
+                LINHA(13) = LineInput(1)
+                LINHA(14) = LineInput(1)
+                LINHA(15) = LineInput(1)
+                LINHA(16) = LineInput(1)
+                LINHA(17) = LineInput(1)
+                LINHA(18) = LineInput(1)
+                LINHA(19) = LineInput(1)
+                LINHA(20) = LineInput(1)
 
-            TXTREFE.Text = Trim(Mid(LINHA(1), 25))
-            TXTCLIE.Text = Trim(Mid(LINHA(2), 25))
-            TXTENDR.Text = Trim(Mid(LINHA(3), 25))
-            TXTBCES.Text = Trim(Mid(LINHA(4), 25))
-            ComboBox0.Text = Trim(Mid(LINHA(5), 25))
-            TXTNFUR.Text = Trim(Mid(LINHA(6), 25))
-            TXTDIMA.Text = Trim(Mid(LINHA(7), 25, 10))
-            TXTDTMA.Text = Trim(Mid(LINHA(7), 36, 10))
-            TXTCOT1.Text = Trim(Mid(LINHA(8), 25))
-            TXTENGE.Text = Trim(Mid(LINHA(9), 25))
-            ' Water level and its date/hour were saved left-aligned in 10 and 20 characters, so
-            ' they sit at columns 25-34 and 35-54.
-            TXTNAIN.Text = Trim(Mid(LINHA(10), 25, 10))
-            TXTNAINDH.Text = Trim(Mid(LINHA(10), 35, 20))
-            TXTNAFI.Text = Trim(Mid(LINHA(11), 25, 10))
-            TXTNAFIDH.Text = Trim(Mid(LINHA(11), 35, 20))
-            TXTDENU.Text = Trim(Mid(LINHA(12), 25))
-            TXTDEST.Text = Trim(Mid(LINHA(13), 25))
+                TXTREFE.Text = Trim(Mid(LINHA(1), 25))
+                TXTCLIE.Text = Trim(Mid(LINHA(2), 25))
+                TXTENDR.Text = Trim(Mid(LINHA(3), 25))
+                TXTBCES.Text = Trim(Mid(LINHA(4), 25))
+                ComboBox0.Text = Trim(Mid(LINHA(5), 25))
+                TXTNFUR.Text = Trim(Mid(LINHA(6), 25))
+                TXTDIMA.Text = Trim(Mid(LINHA(7), 25, 10))
+                TXTDTMA.Text = Trim(Mid(LINHA(7), 36, 10))
+                TXTCOT1.Text = Trim(Mid(LINHA(8), 25))
+                TXTENGE.Text = Trim(Mid(LINHA(9), 25))
+                ' Water level and its date/hour were saved left-aligned in 10 and 20 characters, so
+                ' they sit at columns 25-34 and 35-54.
+                TXTNAIN.Text = Trim(Mid(LINHA(10), 25, 10))
+                TXTNAINDH.Text = Trim(Mid(LINHA(10), 35, 20))
+                TXTNAFI.Text = Trim(Mid(LINHA(11), 25, 10))
+                TXTNAFIDH.Text = Trim(Mid(LINHA(11), 35, 20))
+                TXTDENU.Text = Trim(Mid(LINHA(12), 25))
+                TXTDEST.Text = Trim(Mid(LINHA(13), 25))
 
-            ' Three 5-character fields at columns 25, 30 and 35. Trim drops the padding added on
-            ' save.
-            TXTELC1.Text = Trim(Mid(LINHA(14), 25, 5))
-            TXTELC2.Text = Trim(Mid(LINHA(14), 30, 5))
-            TXTELC3.Text = Trim(Mid(LINHA(14), 35, 5))
-            TXTDATAFS.Text = Trim(Mid(LINHA(15), 25, 10))
+                ' Three 5-character fields at columns 25, 30 and 35. Trim drops the padding added on
+                ' save.
+                TXTELC1.Text = Trim(Mid(LINHA(14), 25, 5))
+                TXTELC2.Text = Trim(Mid(LINHA(14), 30, 5))
+                TXTELC3.Text = Trim(Mid(LINHA(14), 35, 5))
+                TXTDATAFS.Text = Trim(Mid(LINHA(15), 25, 10))
 
-            TXTHOFS1.Text = Trim(Mid(LINHA(16), 25, 5))
-            TXTNAFS1.Text = Trim(Mid(LINHA(16), 30, 5))
+                TXTHOFS1.Text = Trim(Mid(LINHA(16), 25, 5))
+                TXTNAFS1.Text = Trim(Mid(LINHA(16), 30, 5))
 
-            TXTHOFS2.Text = Trim(Mid(LINHA(17), 25, 5))
-            TXTNAFS2.Text = Trim(Mid(LINHA(17), 30, 5))
+                TXTHOFS2.Text = Trim(Mid(LINHA(17), 25, 5))
+                TXTNAFS2.Text = Trim(Mid(LINHA(17), 30, 5))
 
-            TXTHOFS3.Text = Trim(Mid(LINHA(18), 25, 5))
-            TXTNAFS3.Text = Trim(Mid(LINHA(18), 30, 5))
+                TXTHOFS3.Text = Trim(Mid(LINHA(18), 25, 5))
+                TXTNAFS3.Text = Trim(Mid(LINHA(18), 30, 5))
 
-            TXTHOFS4.Text = Trim(Mid(LINHA(19), 25, 5))
-            TXTNAFS4.Text = Trim(Mid(LINHA(19), 30, 5))
+                TXTHOFS4.Text = Trim(Mid(LINHA(19), 25, 5))
+                TXTNAFS4.Text = Trim(Mid(LINHA(19), 30, 5))
 
-            TXTCOMEN.Text = Trim(Mid(LINHA(20), 25))
+                TXTCOMEN.Text = Trim(Mid(LINHA(20), 25))
 
 
-            ' Val reads the leading number, so a zero or non-numeric count loads no rows.
-            TXT = LineInput(1)
-            NG = Val(TXT)
-            For I = 1 To NG
-                GOLPESX = LineInput(1)
-                ' Fixed columns: depth 1-5, then three blows/penetration pairs at 9-10/12-13,
-                ' 17-18/20-21 and 25-26/28-29. A short row yields empty pairs.
-                GOLPES(I, 1) = Mid(GOLPESX, 1, 5)
-                GOLPES(I, 2) = Mid(GOLPESX, 9, 2)
-                GOLPES(I, 3) = Mid(GOLPESX, 12, 2)
-                GOLPES(I, 4) = Mid(GOLPESX, 17, 2)
-                GOLPES(I, 5) = Mid(GOLPESX, 20, 2)
-                GOLPES(I, 6) = Mid(GOLPESX, 25, 2)
-                GOLPES(I, 7) = Mid(GOLPESX, 28, 2)
-            Next I
-            LBGOLPES.Items.Clear()
-            For I = 1 To NG
-                LBGOLPES.Items.Add(GOLPES(I, 1) & "    " & GOLPES(I, 2) & "    " & GOLPES(I, 3) & "       " & GOLPES(I, 4) & "    " & GOLPES(I, 5) & "        " & GOLPES(I, 6) & "    " & GOLPES(I, 7))
-            Next I
-            ' Leaves no row selected after the reload.
-            ILB = -1
-            LBGOLPES.SelectedIndex = ILB
+                ' Val reads the leading number, so a zero or non-numeric count loads no rows.
+                TXT = LineInput(1)
+                NG = Val(TXT)
+                For I = 1 To NG
+                    GOLPESX = LineInput(1)
+                    ' Fixed columns: depth 1-5, then three blows/penetration pairs at 9-10/12-13,
+                    ' 17-18/20-21 and 25-26/28-29. A short row yields empty pairs.
+                    GOLPES(I, 1) = Mid(GOLPESX, 1, 5)
+                    GOLPES(I, 2) = Mid(GOLPESX, 9, 2)
+                    GOLPES(I, 3) = Mid(GOLPESX, 12, 2)
+                    GOLPES(I, 4) = Mid(GOLPESX, 17, 2)
+                    GOLPES(I, 5) = Mid(GOLPESX, 20, 2)
+                    GOLPES(I, 6) = Mid(GOLPESX, 25, 2)
+                    GOLPES(I, 7) = Mid(GOLPESX, 28, 2)
+                Next I
+                LBGOLPES.Items.Clear()
+                For I = 1 To NG
+                    LBGOLPES.Items.Add(GOLPES(I, 1) & "    " & GOLPES(I, 2) & "    " & GOLPES(I, 3) & "       " & GOLPES(I, 4) & "    " & GOLPES(I, 5) & "        " & GOLPES(I, 6) & "    " & GOLPES(I, 7))
+                Next I
+                ' Leaves no row selected after the reload.
+                ILB = -1
+                LBGOLPES.SelectedIndex = ILB
 
-            ' Saved as a 5-character count followed by "[CAMADAS]". Val skips the spaces and stops
-            ' at "[", so "    3[CAMADAS]" gives 3.
-            TXT = LineInput(1)
-            NM = Val(TXT)
-            For I = 1 To NM
+                ' Saved as a 5-character count followed by "[CAMADAS]". Val skips the spaces and stops
+                ' at "[", so "    3[CAMADAS]" gives 3.
+                TXT = LineInput(1)
+                NM = Val(TXT)
+                For I = 1 To NM
 
-                ' Each layer takes two lines, the fixed-column line and then its description. This
-                ' order must match the save handler.
-                MATERIALX = LineInput(1)
-                MATERIAL(I, 7) = LineInput(1)
+                    ' Each layer takes two lines, the fixed-column line and then its description. This
+                    ' order must match the save handler.
+                    MATERIALX = LineInput(1)
+                    MATERIAL(I, 7) = LineInput(1)
 
-                ' Columns 1-5, 9-13, 17-22, 25-30, 33-38 and 41-46 follow the 3-, 3-, 2-, 2- and
-                ' 2-space separators written on save.
-                MATERIAL(I, 1) = Mid(MATERIALX, 1, 5)
-                MATERIAL(I, 2) = Mid(MATERIALX, 9, 5)
-                MATERIAL(I, 3) = Mid(MATERIALX, 17, 6)
-                MATERIAL(I, 4) = Mid(MATERIALX, 25, 6)
-                MATERIAL(I, 5) = Mid(MATERIALX, 33, 6)
-                MATERIAL(I, 6) = Mid(MATERIALX, 41, 6)
+                    ' Columns 1-5, 9-13, 17-22, 25-30, 33-38 and 41-46 follow the 3-, 3-, 2-, 2- and
+                    ' 2-space separators written on save.
+                    MATERIAL(I, 1) = Mid(MATERIALX, 1, 5)
+                    MATERIAL(I, 2) = Mid(MATERIALX, 9, 5)
+                    MATERIAL(I, 3) = Mid(MATERIALX, 17, 6)
+                    MATERIAL(I, 4) = Mid(MATERIALX, 25, 6)
+                    MATERIAL(I, 5) = Mid(MATERIALX, 33, 6)
+                    MATERIAL(I, 6) = Mid(MATERIALX, 41, 6)
 
-                ' Columns 13 to 16 are never written to the file, so every load rebuilds them from
-                ' columns 3 to 6.
-                MATERIAL(I, 13) = SUBMATERIAL(MATERIAL(I, 3))
-                MATERIAL(I, 14) = SUBMATERIAL(MATERIAL(I, 4))
-                MATERIAL(I, 15) = SUBMATERIAL(MATERIAL(I, 5))
-                MATERIAL(I, 16) = SUBMATERIAL(MATERIAL(I, 6))
+                    ' Columns 13 to 16 are never written to the file, so every load rebuilds them from
+                    ' columns 3 to 6.
+                    MATERIAL(I, 13) = SUBMATERIAL(MATERIAL(I, 3))
+                    MATERIAL(I, 14) = SUBMATERIAL(MATERIAL(I, 4))
+                    MATERIAL(I, 15) = SUBMATERIAL(MATERIAL(I, 5))
+                    MATERIAL(I, 16) = SUBMATERIAL(MATERIAL(I, 6))
 
-            Next I
+                Next I
 
-            SUBLBMATERIAL()
-            FileClose(1)
+                SUBLBMATERIAL()
+            Finally
+                FileClose(1)
+            End Try
             CMDFR1_Click(CMDFR1, New System.EventArgs())
             ' Cleared last, after the form is refilled, so the freshly loaded data counts as
             ' saved.
@@ -292,7 +298,7 @@ Partial Class FormSONDAGEM
                 A5 = GOLPES(I, 5) & "   "
 
                 ' Empty second or third pairs are left out, and the reader then gets them back as
-                ' empty strings.
+                ' empty strings, or as blanks where a third pair follows.
                 If GOLPES(I, 4) <> "" And GOLPES(I, 5) <> "" Then
                     A4 = VB6.Format(GOLPES(I, 4), "@@") & "/"
                     A5 = GOLPES(I, 5) & "   "
@@ -304,6 +310,8 @@ Partial Class FormSONDAGEM
                 If GOLPES(I, 6) <> "" And GOLPES(I, 7) <> "" Then
                     A6 = VB6.Format(GOLPES(I, 6), "@@") & "/"
                     A7 = GOLPES(I, 7)
+                    ' A left-out second pair still takes its 8 columns, so the third stays at 25.
+                    If A4 = "" Then A4 = Space(8)
                 Else
                     A6 = ""
                     A7 = ""

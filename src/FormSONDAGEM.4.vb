@@ -37,6 +37,8 @@ Partial Class FormSONDAGEM
             If FLAGSALVAR = True Then
                 If MsgBox("Deseja SALVAR ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Aviso") = MsgBoxResult.Yes Then
                     CMDSALVARDADOS_Click(CMDSALVARDADOS, New System.EventArgs())
+                    ' A save cancelled in its dialog leaves FLAGSALVAR set: drawing stops, as on declining.
+                    If FLAGSALVAR = True Then Exit Sub
                 Else
                     ' Declining the save cancels drawing altogether: no action code is written and
                     ' the form stays open.

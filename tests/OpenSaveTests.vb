@@ -19,7 +19,9 @@ Public Class OpenSaveTests
             FORM.ComboBox0.Text = "PADRAO"
             FORM.TXTELC1.Text = "1.2" : FORM.TXTDATAFS.Text = "05/03/2026" : FORM.TXTHOFS4.Text = "17:00" : FORM.TXTNAFS4.Text = "2.10" : FORM.TXTCOMEN.Text = "SEM OBS"
             For Each DEPTH In {"1", "2", "3"}
-                Type(FORM.TXTPROFS, DEPTH) : Type(FORM.TXTGO1S, DEPTH & "0") : Click(FORM.CMDOK)
+                Type(FORM.TXTPROFS, DEPTH) : Type(FORM.TXTGO1S, DEPTH & "0")
+                If DEPTH = "3" Then Type(FORM.TXTGO3S, "12")
+                Click(FORM.CMDOK)
             Next
             Click(FORM.CMDFR3)
             For Each LAYER In {"0 2", "2 5"}
@@ -34,8 +36,8 @@ Public Class OpenSaveTests
             Assert.Equal({ReferenceFile, DataFile, 0S}, {CAD.GetSystemVariable("USERS2"), CAD.GetSystemVariable("USERS4"), CAD.GetSystemVariable("USERI5")})
             Dim LINES = File.ReadAllLines(SURVEY)
             Assert.Equal({"RELATÓRIO............ = 0012", "MODELO DE RELATORIO.....PADRAO", "DATA ................ = 01/03/2026-05/03/2026",
-                          "NIVEL DE AGUA INICIAL = 1.20      01/03/2026 08:00    ", " 3 ", "01.00   10/15   ", "    2[CAMADAS]",
-                          "00.00   02.00   ARGILA  NENHUM  NENHUM  NENHUM", "CAMADA 0 2"}, {LINES(0), LINES(4), LINES(6), LINES(9), LINES(20), LINES(21), LINES(24), LINES(25), LINES(26)})
+                          "NIVEL DE AGUA INICIAL = 1.20      01/03/2026 08:00    ", " 3 ", "01.00   10/15   ", "03.00   30/15           12/15", "    2[CAMADAS]",
+                          "00.00   02.00   ARGILA  NENHUM  NENHUM  NENHUM", "CAMADA 0 2"}, {LINES(0), LINES(4), LINES(6), LINES(9), LINES(20), LINES(21), LINES(23), LINES(24), LINES(25), LINES(26)})
             Assert.Equal(29, LINES.Length)
             FORM.TXTCOMEN.Text = "OUTRA OBS"
             Answer("OK")
@@ -49,6 +51,7 @@ Public Class OpenSaveTests
             SAVED(20) = "OUTRA OBS"
             Assert.Equal(SAVED, Fields(FORM))
             Assert.Equal({"01.00", "02.00", "03.00"}, FORM.LBGOLPES.Items.Cast(Of String)().Select(Function(ROW) ROW.Substring(0, 5)))
+            Assert.EndsWith("        12    15", CStr(FORM.LBGOLPES.Items(2)))
             Assert.Equal({"00.00 02.00  ARGILA   NENHUM   NENHUM   NENHUM    CAMADA 0 2          ",
                           "02.00 05.00  ARGILA   NENHUM   NENHUM   NENHUM    CAMADA 2 5          "}, FORM.LBMATERIAL.Items.Cast(Of String)())
         End Using
@@ -71,20 +74,27 @@ Public Class OpenSaveTests
     End Sub
 
     <Fact>
-    Public Sub OpeningOffersToSaveAndACancelledDialogChoosesNoFile()
+    Public Sub ACancelledDialogChoosesNoFileAndKeepsTheOpenSurvey()
+        Const NONE As String = "Nenhum arquivo foi escolhido ou o procedimento foi cancelado pelo usuário."
         NewSurvey("EMPRESA")
+        Dim SURVEY = Path.Combine(Folder, "0012-SP-02.txt")
         Using FORM = ShownForm()
-            FORM.TXTCLIE.Text = "CONSTRUTORA X"
-            FORM.TXTREFE.Text = "0099"
+            FillSurvey(FORM, "SP-02")
+            Answer("Cancel", "OK")
+            Click(FORM.CMDSALVARDADOS)
+            Assert.Contains(NONE, Said)
+            Assert.False(File.Exists("0012-SP-02"))
+            Answer("Save|" & SURVEY, "OK")
+            Click(FORM.CMDSALVARDADOS)
+            FORM.TXTCLIE.Text = "CONSTRUTORA Y"
             Answer("No", "Cancel", "OK")
             Click(FORM.CMDABRIRDADOS)
             Assert.Contains("Deseja SALVAR ?", Said)
-            Assert.Contains("Nenhum arquivo foi escolhido ou o procedimento foi cancelado pelo usuário.", Said)
-            Answer("Cancel", "OK")
+            Assert.Contains(NONE, Said)
+            Assert.Equal("CONSTRUTORA Y", FORM.TXTCLIE.Text)
+            Answer("OK")
             Click(FORM.CMDSALVARDADOS)
-            Assert.Contains("Nenhum arquivo foi escolhido ou o procedimento foi cancelado pelo usuário.", Said)
-            Assert.False(File.Exists("0099-"))
-            Assert.Equal("CONSTRUTORA X", FORM.TXTCLIE.Text)
+            Assert.Contains("CONSTRUTORA Y", File.ReadAllText(SURVEY))
         End Using
     End Sub
 End Class
