@@ -30,7 +30,7 @@ Partial Class FormSONDAGEM
     ''' </summary>
     Private Sub CMDDESENHAR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMDDESENHAR.Click
         CMDFR1_Click(CMDFR1, New System.EventArgs())
-        ZwSoft.ZwCAD.ApplicationServices.Application.SetSystemVariable("USERS5", CType(Me.ComboBox0.Text, Object))
+        ZwSoft.ZwCAD.ApplicationServices.Application.SetSystemVariable("USERS5", Me.ComboBox0.Text)
         Call VERIFICADADOS()
         ' If any field is missing, nothing is written and the form stays open.
         If XFLAGVERIFICA = True Then

@@ -285,14 +285,14 @@ Partial Friend Class FormSONDAGEM
 	End Sub
 
 	Private Sub TXTPROFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTPROFS.KeyPress
-		If e.KeyChar = Chr(13) Then
+		If e.KeyChar = ControlChars.Cr Then
 			' Enter moves to the next control, as Tab does.
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
 	Private Sub TXTGO1S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTGO1S.KeyPress
-		If e.KeyChar = Chr(13) Then
+		If e.KeyChar = ControlChars.Cr Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
@@ -306,13 +306,13 @@ Partial Friend Class FormSONDAGEM
 	End Sub
 
 	Private Sub TXTCA1S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTCA1S.KeyPress
-		If e.KeyChar = Chr(13) Then
+		If e.KeyChar = ControlChars.Cr Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
 	Private Sub TXTGO2S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTGO2S.KeyPress
-		If e.KeyChar = Chr(13) Then
+		If e.KeyChar = ControlChars.Cr Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
@@ -325,13 +325,13 @@ Partial Friend Class FormSONDAGEM
 	End Sub
 
 	Private Sub TXTCA2S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTCA2S.KeyPress
-		If e.KeyChar = Chr(13) Then
+		If e.KeyChar = ControlChars.Cr Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
 
 	Private Sub TXTGO3S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTGO3S.KeyPress
-		If e.KeyChar = Chr(13) Then
+		If e.KeyChar = ControlChars.Cr Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
@@ -344,7 +344,7 @@ Partial Friend Class FormSONDAGEM
 	End Sub
 
 	Private Sub TXTCA3S_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXTCA3S.KeyPress
-		If e.KeyChar = Chr(13) Then
+		If e.KeyChar = ControlChars.Cr Then
 			Me.ProcessTabKey(True)
 		End If
 	End Sub
