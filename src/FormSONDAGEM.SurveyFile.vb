@@ -198,11 +198,9 @@ Partial Class FormSONDAGEM
         If XARQTXT = "" Then
             SaveFileDialog1.Title = "Selecione Arquivo de Sondagem..."
             SaveFileDialog1.Filter = "Arquivo de Sondagem (*.txt) |*.txt"
-            If XARQTXT = "" Then
-                ' Default name is report and boring number, for example "1234" and "SP-01" give
-                ' "1234-SP-01".
-                XARQTXT = TXTREFE.Text & "-" & TXTNFUR.Text
-            End If
+            ' Default name is report and boring number, for example "1234" and "SP-01" give
+            ' "1234-SP-01".
+            XARQTXT = TXTREFE.Text & "-" & TXTNFUR.Text
             SaveFileDialog1.FileName = XARQTXT
             If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then SaveFileDialog1.FileName = ""
             XARQTXT = SaveFileDialog1.FileName
@@ -294,8 +292,6 @@ Partial Class FormSONDAGEM
                 A1 = GOLPES(I, 1) & "   "
                 A2 = VB6.Format(GOLPES(I, 2), "@@") & "/"
                 A3 = GOLPES(I, 3) & "   "
-                A4 = VB6.Format(GOLPES(I, 4), "@@") & "/"
-                A5 = GOLPES(I, 5) & "   "
 
                 ' Empty second or third pairs are left out, and the reader then gets them back as
                 ' empty strings, or as blanks where a third pair follows.
