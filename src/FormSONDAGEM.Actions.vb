@@ -237,14 +237,14 @@ Partial Class FormSONDAGEM
     ''' </summary>
     Public Sub SUBGRAVAREF()
         Dim XLLL(,) As String
-        Dim XCH2, LIN As Short
-        Dim ACHOU As Boolean
+        Dim IREG, LIN As Short
+        Dim NAOACHOU As Boolean
         Dim MUDOU As Boolean
         ' Records are stored from index 1 up to 9999; row 0 and column 0 are unused.
         ReDim XLLL(9999, 4)
-        ' ACHOU stays True only when no record has this report number, and that is what triggers
-        ' the append below.
-        ACHOU = True
+        ' NAOACHOU stays True only when no record has this report number, and that is what
+        ' triggers the append below.
+        NAOACHOU = True
         MUDOU = False
         FileOpen(3, XARQREF, OpenMode.Input)
         LIN = 0
@@ -255,7 +255,7 @@ Partial Class FormSONDAGEM
             XLLL(LIN, 3) = LineInput(3)
             XLLL(LIN, 4) = LineInput(3)
             If XLLL(LIN, 1) = TXTREFE.Text Then
-                ACHOU = False
+                NAOACHOU = False
                 If (XLLL(LIN, 2) <> TXTCLIE.Text) Or (XLLL(LIN, 3) <> TXTENDR.Text) Or (XLLL(LIN, 4) <> TXTBCES.Text) Then
                     XLLL(LIN, 2) = TXTCLIE.Text
                     XLLL(LIN, 3) = TXTENDR.Text
@@ -265,7 +265,7 @@ Partial Class FormSONDAGEM
             End If
         Loop
         FileClose(3)
-        If ACHOU = True Then
+        If NAOACHOU = True Then
             LIN = LIN + 1
             XLLL(LIN, 1) = TXTREFE.Text
             XLLL(LIN, 2) = TXTCLIE.Text
@@ -273,14 +273,14 @@ Partial Class FormSONDAGEM
             XLLL(LIN, 4) = TXTBCES.Text
         End If
         ' The file is rewritten only when a record was added or changed.
-        If ACHOU = True Or MUDOU = True Then
+        If NAOACHOU = True Or MUDOU = True Then
             FileOpen(3, XARQREF, OpenMode.Output)
-            For XCH2 = 1 To LIN
-                PrintLine(3, XLLL(XCH2, 1))
-                PrintLine(3, XLLL(XCH2, 2))
-                PrintLine(3, XLLL(XCH2, 3))
-                PrintLine(3, XLLL(XCH2, 4))
-            Next XCH2
+            For IREG = 1 To LIN
+                PrintLine(3, XLLL(IREG, 1))
+                PrintLine(3, XLLL(IREG, 2))
+                PrintLine(3, XLLL(IREG, 3))
+                PrintLine(3, XLLL(IREG, 4))
+            Next IREG
             FileClose(3)
         End If
     End Sub

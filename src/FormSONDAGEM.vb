@@ -238,8 +238,8 @@ Partial Friend Class FormSONDAGEM
             'ROTINA PARA TERMINAR DE INTRODUZIR perfil MATERIAL...............................................................
             'monto a matriz definitiva com os dados inseridos e os antigos..................................
             K = K + 1
-            ' The remaining old rows are copied one slot further down. In the example 03.00 moves
-            ' from row 2 to row 3.
+            ' The remaining old rows are copied one slot further down: with layers at 01.00 and
+            ' 03.00 and 02.00 entered, 03.00 moves from row 2 to row 3.
             While I <= NM
                 For J = 1 To 16
                     MATERIALV(K, J) = MATERIAL(I, J)
